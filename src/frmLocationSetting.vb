@@ -35,6 +35,24 @@ Public Class frmLocationSetting
         chkIsManufactory.Checked = gPickedIsManufactory
     End Sub
 
+    ''' <summary>
+    ''' Makes the location on the form current and keeps it in the settings file, so it is still
+    ''' current after a restart.
+    ''' </summary>
+    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        gCurrentLocationGUID = New Guid(txtLocationGUID.Text)
+        gCurrentLocationName = txtLocation.Text
+        gCurrentLocationCode = txtLocationCode.Text
+        gCurrentLocationIsManufactory = chkIsManufactory.Checked
+
+        AppSettings.LocationGUID = gCurrentLocationGUID
+        AppSettings.LocationName = gCurrentLocationName
+        AppSettings.LocationCode = gCurrentLocationCode
+        AppSettings.IsManufactory = gCurrentLocationIsManufactory
+        AppSettings.SaveSettings()
+        Me.Close()
+    End Sub
+
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()
     End Sub

@@ -24,6 +24,7 @@ Partial Class frmMain
         Me.mainMenu1 = New System.Windows.Forms.MainMenu()
         Me.MenuItem1 = New System.Windows.Forms.MenuItem()
         Me.menuSetting = New System.Windows.Forms.MenuItem()
+        Me.menuManufactureHistory = New System.Windows.Forms.MenuItem()
         Me.menuExit = New System.Windows.Forms.MenuItem()
         Me.btnTransferIn = New System.Windows.Forms.Button()
         Me.btnTransferOut = New System.Windows.Forms.Button()
@@ -38,12 +39,17 @@ Partial Class frmMain
         'MenuItem1
         '
         Me.MenuItem1.MenuItems.Add(Me.menuSetting)
+        Me.MenuItem1.MenuItems.Add(Me.menuManufactureHistory)
         Me.MenuItem1.MenuItems.Add(Me.menuExit)
         Me.MenuItem1.Text = "Menu"
         '
         'menuSetting
         '
         Me.menuSetting.Text = "Location Settings"
+        '
+        'menuManufactureHistory
+        '
+        Me.menuManufactureHistory.Text = "Manufacture History"
         '
         'menuExit
         '
@@ -106,6 +112,7 @@ Partial Class frmMain
     Friend WithEvents lblHeader As System.Windows.Forms.Label
     Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
     Friend WithEvents menuSetting As System.Windows.Forms.MenuItem
+    Friend WithEvents menuManufactureHistory As System.Windows.Forms.MenuItem
     Friend WithEvents menuExit As System.Windows.Forms.MenuItem
     Friend WithEvents btnLogOff As System.Windows.Forms.Button
 End Class

@@ -12,6 +12,15 @@ Public Class frmMain
         Frm.ShowDialog()
     End Sub
 
+    ''' <summary>
+    ''' The history form adds each pipe it removes to gManufactoryRemovedList.
+    ''' </summary>
+    Private Sub menuManufactureHistory_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuManufactureHistory.Click
+        gManufactoryRemovedList = New ArrayList
+        Dim Frm As New frmManufactureHistory
+        Frm.ShowDialog()
+    End Sub
+
     Private Sub btnTransferIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTransferIn.Click
         ' The wait cursor covers building and loading the form, and it is reset only after the
         ' dialog closes.

@@ -150,6 +150,7 @@ Public Class frmTransferOut
                 paramList(3) = New SqlCeParameter("@ModeOfFailure", mdlDeclaration.gModeOfFailure)
                 paramList(4) = New SqlCeParameter("@TransactionDate", Date.Now)
                 clsDBPipeTransaction.Update(guidTransaction, paramList)
+                guidPipeTransaction = guidTransaction
 
 
             Else

@@ -36,6 +36,8 @@ Module mdlSQLCE
         CreateTableUsers()
         CreateTablePipeTransaction()
         CreateTableStoreLocation()
+        CreateTablePipe()
+        CreateTablePipeCondition()
 
     End Sub
 
@@ -121,6 +123,60 @@ Module mdlSQLCE
                     & "[IsManufactory] [bit] DEFAULT ((0))," _
                     & "[CreatedDate] [datetime] DEFAULT getdate()," _
                     & "[ModifiedDate] [datetime])"
+
+                    If SQLCEExecuteSQLStatement(strSQL) = False Then
+                        Exit Sub
+                    End If
+                End If
+            End If
+
+        Catch ex As SqlCeException
+            MessageBox.Show(ex.Message)
+        End Try
+
+    End Sub
+
+    Sub CreateTablePipe()
+
+        Try
+            If File.Exists(gDatabaseFile) Then
+                If SQLCECheckTableExists("Pipe") = False Then
+                    ' CreatedDate is left to the database by clsDBPipe.InsertRecord, and GetPipes
+                    ' filters on it.
+                    Dim strSQL As String = "CREATE TABLE [Pipe] " _
+                    & "([PipeID] uniqueidentifier PRIMARY KEY DEFAULT newid() ," _
+                    & "[PipeNumber] NVARCHAR(250) ," _
+                    & "[PipeDescription] NVARCHAR(1000) ," _
+                    & "[ManufactoryID] uniqueidentifier ," _
+                    & "[ManufactoryDate] [datetime] ," _
+                    & "[Grade] NVARCHAR(50) ," _
+                    & "[InspectionDate] [datetime] ," _
+                    & "[InspectedBy] NVARCHAR(50) ," _
+                    & "[CreatedDate] [datetime] DEFAULT getdate()," _
+                    & "[CreatedUTCDate] [datetime]," _
+                    & "[SyncedUTCDate] datetime)"
+
+                    If SQLCEExecuteSQLStatement(strSQL) = False Then
+                        Exit Sub
+                    End If
+                End If
+            End If
+
+        Catch ex As SqlCeException
+            MessageBox.Show(ex.Message)
+        End Try
+
+    End Sub
+
+    Sub CreateTablePipeCondition()
+
+        Try
+            If File.Exists(gDatabaseFile) Then
+                If SQLCECheckTableExists("PipeCondition") = False Then
+                    Dim strSQL As String = "CREATE TABLE [PipeCondition] " _
+                    & "([PipeConditionID] uniqueidentifier PRIMARY KEY DEFAULT newid() ," _
+                    & "[ConditionName] NVARCHAR(10) ," _
+                    & "[ConditionOrder] int)"
 
                     If SQLCEExecuteSQLStatement(strSQL) = False Then
                         Exit Sub
