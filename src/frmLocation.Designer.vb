@@ -34,6 +34,7 @@ Partial Class frmLocation
         Me.gridLocation.BackgroundColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.gridLocation.Location = New System.Drawing.Point(3, 4)
         Me.gridLocation.Name = "gridLocation"
+        Me.gridLocation.ReadOnly = True
         Me.gridLocation.Size = New System.Drawing.Size(234, 225)
         Me.gridLocation.TabIndex = 0
         Me.gridLocation.TableStyles.Add(Me.DataGridTableStyle1)
@@ -82,7 +83,6 @@ Partial Class frmLocation
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.AutoScroll = True
         Me.ClientSize = New System.Drawing.Size(240, 268)
-        Me.ControlBox = False
         Me.Controls.Add(Me.btnClose)
         Me.Controls.Add(Me.btnSelect)
         Me.Controls.Add(Me.gridLocation)

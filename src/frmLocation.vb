@@ -17,7 +17,8 @@ Public Class frmLocation
         If gridLocation.CurrentRowIndex < 0 Then
             Exit Sub
         End If
-        Dim row As DataRow = DirectCast(gridLocation.DataSource, DataTable).Rows(gridLocation.CurrentRowIndex)
+        ' The grid shows the table's default view, which a click on a column header sorts.
+        Dim row As DataRowView = DirectCast(gridLocation.DataSource, DataTable).DefaultView(gridLocation.CurrentRowIndex)
         gPickedLocationGUID = CType(row("Location ID"), Guid)
         gPickedLocationName = row("Location Name").ToString
         gPickedLocationCode = row("Location Code").ToString

@@ -38,6 +38,9 @@ Public Class frmManufactureHistory
                     clsDBPipe.DeleteRecord(pipeID)
                     Dim dt As DataTable = DirectCast(gridPipe.DataSource, DataTable)
                     dt.Rows(gridPipe.CurrentRowIndex).Delete()
+                    ' Without AcceptChanges the deleted row stays in Rows, and the next Remove
+                    ' would delete it again instead of the row shown.
+                    dt.AcceptChanges()
                     gridPipe.Refresh()
                     MessageBox.Show("Removed successfully")
                     ' Reached only after the database delete succeeded; a failure jumps to the
