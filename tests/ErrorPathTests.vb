@@ -16,10 +16,7 @@ Public Class ErrorPathTests
 
     <Fact>
     Public Sub DataCallsOnADatabaseWithoutTheirTableThrowTheirOwnMessage()
-        gDatabaseDirectory = Path.Combine(Path.GetTempPath(), "stst-" & Guid.NewGuid().ToString("N"))
-        gDatabaseFile = Path.Combine(gDatabaseDirectory, "Empty.sdf")
-        gConnectionString = "Data Source = " & gDatabaseFile
-        SQLCECreateDatabase(gDatabaseDirectory, gDatabaseFile, gConnectionString)
+        NewDatabase(withTables:=False)
         Assert.True(File.Exists(gDatabaseFile))
 
         Assert.StartsWith("clsDBUsers - UserCheck: ", Assert.ThrowsAny(Of Exception)(Function() clsDBUsers.UserCheck("ann", "secret")).Message)

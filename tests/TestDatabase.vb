@@ -6,14 +6,20 @@ Imports System.Data.SqlServerCe
 ''' <summary>Points the program's database settings at a new file and fills it with test rows.</summary>
 Friend Module TestDatabase
 
-    ''' <summary>A new temporary database made by the program's own CreateDatabase.</summary>
-    Function NewDatabase() As String
+    ''' <summary>
+    ''' A new temporary database made by the program's own CreateDatabase, or with no tables by
+    ''' its SQLCECreateDatabase.
+    ''' </summary>
+    Sub NewDatabase(Optional ByVal withTables As Boolean = True)
         gDatabaseDirectory = Path.Combine(Path.GetTempPath(), "stst-" & Guid.NewGuid().ToString("N"))
         gDatabaseFile = Path.Combine(gDatabaseDirectory, "RSTS.sdf")
         gConnectionString = "Data Source = " & gDatabaseFile
-        CreateDatabase()
-        Return gDatabaseFile
-    End Function
+        If withTables Then
+            CreateDatabase()
+        Else
+            SQLCECreateDatabase(gDatabaseDirectory, gDatabaseFile, gConnectionString)
+        End If
+    End Sub
 
     Sub Execute(ByVal strSQL As String, ByVal ParamArray parameters() As SqlCeParameter)
         Using cn As New SqlCeConnection(gConnectionString)
