@@ -18,6 +18,7 @@ Public Class frmLogon
       ByVal sender As Object, ByVal e As System.EventArgs) _
       Handles btnExit.Click
         Application.Exit()
+        End
     End Sub
 
     ''' <summary>

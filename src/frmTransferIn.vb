@@ -256,6 +256,7 @@ Public Class frmTransferIn
                        MessageBoxButtons.YesNo, MessageBoxIcon.Question, _
                        MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
             Application.Exit()
+            End
         End If
     End Sub
 

@@ -337,6 +337,7 @@ Public Class frmTransferOut
     Private Sub menuExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuExit.Click
         If MessageBox.Show("Are you sure you want to exist?", "Existing...", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
             Application.Exit()
+            End
         End If
     End Sub
 
