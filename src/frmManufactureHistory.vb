@@ -37,7 +37,7 @@ Public Class frmManufactureHistory
                     Dim pipeID As Guid = New Guid(gridPipe.Item(gridPipe.CurrentRowIndex, 0).ToString)
                     clsDBPipe.DeleteRecord(pipeID)
                     Dim dt As DataTable = DirectCast(gridPipe.DataSource, DataTable)
-                    dt.Rows(gridPipe.CurrentRowIndex).Delete()
+                    dt.DefaultView(gridPipe.CurrentRowIndex).Delete()
                     ' Without AcceptChanges the deleted row stays in Rows, and the next Remove
                     ' would delete it again instead of the row shown.
                     dt.AcceptChanges()

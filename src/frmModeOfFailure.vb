@@ -41,6 +41,7 @@ Public Class frmModeOfFailure
                 Me.DialogResult = Windows.Forms.DialogResult.Yes
             Case Else
         End Select
+        frmComment.Dispose()
     End Sub
 
     ''' <summary>

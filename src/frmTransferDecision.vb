@@ -17,6 +17,7 @@ Public Class frmTransferDecision
                 Me.Close()
             Case Else
         End Select
+        frmModeOfFailure.Dispose()
     End Sub
 
     Private Sub menuCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuCancel.Click

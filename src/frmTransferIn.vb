@@ -52,8 +52,9 @@ Public Class frmTransferIn
                     ' The database delete runs first, so if it throws, the grid row stays.
                     clsDBPipeTransaction.DeleteRecord(guidRow)
                     '----------------------------------------------------------------------------------------------
+                    ' The grid shows the table's default view, whose order can differ from Rows.
                     Dim dt As DataTable = gridItem.DataSource
-                    dt.Rows(gridItem.CurrentRowIndex).Delete()
+                    dt.DefaultView(gridItem.CurrentRowIndex).Delete()
                     gridItem.Refresh()
 
                     lblTotal.Text = dt.Rows.Count
@@ -102,6 +103,7 @@ Public Class frmTransferIn
             'Select condition
             Dim frmTransferDecision As New frmTransferDecision
             frmTransferDecision.ShowDialog()
+            frmTransferDecision.Dispose()
 
             ' The condition was cleared above, so an empty value means the dialog set none.
             ' Nothing is saved and the grid is left unchanged.

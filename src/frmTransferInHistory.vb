@@ -16,7 +16,7 @@ Public Class frmTransferInHistory
                 ' is not added to the removed list.
                 clsDBPipeTransaction.DeleteRecord(AutoID)
                 dtData = Me.gridPipe.DataSource
-                dtData.Rows(Me.gridPipe.CurrentRowIndex).Delete()
+                dtData.DefaultView(Me.gridPipe.CurrentRowIndex).Delete()
                 ' Without AcceptChanges the deleted row stays in Rows with a Deleted state, so
                 ' Rows.Count would still include it.
                 dtData.AcceptChanges()
@@ -51,6 +51,7 @@ Public Class frmTransferInHistory
                 Dim dlg As New frmLocationSetting
                 ' The list is not loaded after this dialog closes; Reload must be pressed.
                 dlg.ShowDialog()
+                dlg.Dispose()
             Else
                 Dim dtData As DataTable
                 Windows.Forms.Cursor.Current = Cursors.WaitCursor

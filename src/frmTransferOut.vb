@@ -58,9 +58,9 @@ Public Class frmTransferOut
                 ' row stays visible.
                 clsDBPipeTransaction.DeleteRecord(guidTransaction)
 
-                'remove row from datagrid
+                'remove row from datagrid, through the default view that the grid shows
                 Dim tbDelivery As DataTable = gridItem.DataSource
-                tbDelivery.Rows(gridItem.CurrentRowIndex).Delete()
+                tbDelivery.DefaultView(gridItem.CurrentRowIndex).Delete()
 
                 MessageBox.Show("Removed successfully")
 
@@ -122,6 +122,7 @@ Public Class frmTransferOut
             End If
             Dim frm As New frmTransferDecision()
             frm.ShowDialog()
+            frm.Dispose()
             ' An empty condition means the decision dialog was closed without choosing, so nothing
             ' is saved.
             If mdlDeclaration.gTransferCondition = "" Then

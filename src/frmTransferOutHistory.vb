@@ -22,7 +22,7 @@ Public Class frmTransferOutHistory
                 ' nothing is added to the removed list.
                 clsDBPipeTransaction.DeleteRecord(oid)
                 Dim rTable As DataTable = gridPipe.DataSource
-                rTable.Rows(gridPipe.CurrentRowIndex).Delete()
+                rTable.DefaultView(gridPipe.CurrentRowIndex).Delete()
                 ' AcceptChanges drops the deleted row, so Rows.Count below no longer counts it.
                 rTable.AcceptChanges()
                 gridPipe.Refresh()
@@ -63,6 +63,7 @@ Public Class frmTransferOutHistory
 
                 Dim frm As frmLocationSetting = New frmLocationSetting()
                 frm.ShowDialog()
+                frm.Dispose()
 
                 ' Nothing is loaded after the location dialog, even if a location was set there.
                 ' The user must press Reload.

@@ -197,20 +197,18 @@ Module mdlSQLCE
     ''' </summary>
     Sub SQLCECreateDatabase(ByVal strPath As String, ByVal strNameAndPath As String, ByVal gConnectionString As String)
 
+        Dim enginecreatedb As SqlServerCe.SqlCeEngine = Nothing
+
         Try
             If File.Exists(strNameAndPath) = True Then
                 Exit Sub
             End If
-
-            Dim enginecreatedb As SqlServerCe.SqlCeEngine
 
             ' CreateDirectory does nothing if the folder already exists.
             Directory.CreateDirectory(strPath)
 
             enginecreatedb = New SqlCeEngine(gConnectionString)
             enginecreatedb.CreateDatabase()
-
-            enginecreatedb.Dispose()
 
         Catch ex As SqlCeException
             MessageBox.Show(ex.Message)
@@ -219,7 +217,7 @@ Module mdlSQLCE
             MessageBox.Show(ex.Message)
             clsUtility.WriteToLogFile("SQLCECreateDatabase2", ex.Message)
         Finally
-
+            If enginecreatedb IsNot Nothing Then enginecreatedb.Dispose()
         End Try
 
     End Sub
@@ -230,8 +228,10 @@ Module mdlSQLCE
     ''' </summary>
     Function SQLCECheckTableExists(ByVal strTableName As String) As Boolean
 
-        Dim DA As SqlCeDataAdapter
+        Dim DA As SqlCeDataAdapter = Nothing
         Dim DS As DataSet = New DataSet("dsTable")
+        Dim CN As SqlCeConnection = Nothing
+        Dim CommandSQL As SqlCeCommand = Nothing
 
         Try
             ' False is set first, so any early exit reports the table as missing, and callers then
@@ -241,13 +241,12 @@ Module mdlSQLCE
             If File.Exists(gDatabaseFile) = True Then
                 Dim strSQL As String
                 Dim iCount As Integer
-                Dim CN As SqlCeConnection
 
                 CN = New SqlCeConnection(gConnectionString)
                 CN.Open()
 
                 strSQL = "SELECT * FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_NAME = @TableName"
-                Dim CommandSQL As New SqlCeCommand(strSQL, CN)
+                CommandSQL = New SqlCeCommand(strSQL, CN)
                 CommandSQL.Parameters.Add(New SqlCeParameter("@TableName", strTableName))
                 DA = New SqlServerCe.SqlCeDataAdapter(CommandSQL)
                 DA.Fill(DS, "dsTable")
@@ -256,17 +255,16 @@ Module mdlSQLCE
                 If iCount = 1 Then
                     SQLCECheckTableExists = True
                 End If
-
-                CN.Close()
-                CN.Dispose()
-                DA.Dispose()
             End If
 
         Catch ex As SqlCeException
             MessageBox.Show(ex.Message)
             clsUtility.WriteToLogFile("SQLCECheckTableExists", ex.Message)
         Finally
-
+            ' Released on every path, the error path too.
+            If CN IsNot Nothing Then CN.Close() : CN.Dispose()
+            If DA IsNot Nothing Then DA.Dispose()
+            If CommandSQL IsNot Nothing Then CommandSQL.Dispose()
         End Try
 
     End Function
@@ -278,22 +276,17 @@ Module mdlSQLCE
     Function SQLCEExecuteSQLStatement(ByVal strSQL As String) As Boolean
 
         SQLCEExecuteSQLStatement = True
+        Dim CN As SqlCeConnection = Nothing
+        Dim CommandSQL As SqlCeCommand = Nothing
 
         Try
             If File.Exists(gDatabaseFile) = True Then
-                Dim CN As SqlCeConnection
-                Dim CommandSQL As SqlCeCommand
-
                 CN = New SqlCeConnection(gConnectionString)
                 CN.Open()
 
                 CommandSQL = New SqlCeCommand(strSQL, CN)
                 CommandSQL.CommandType = CommandType.Text
                 CommandSQL.ExecuteNonQuery()
-                CommandSQL.Dispose()
-
-                CN.Close()
-                CN.Dispose()
 
             End If
 
@@ -302,7 +295,9 @@ Module mdlSQLCE
             SQLCEExecuteSQLStatement = False
 
         Finally
-
+            ' Released on every path, the error path too.
+            If CommandSQL IsNot Nothing Then CommandSQL.Dispose()
+            If CN IsNot Nothing Then CN.Close() : CN.Dispose()
         End Try
 
     End Function
