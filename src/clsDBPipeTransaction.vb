@@ -55,7 +55,7 @@ Public Class clsDBPipeTransaction
         Dim dt As DataTable
         Try
             Dim strSQL As String
-            If transType = "350" Then 'transfer out
+            If transType = gTransferOut Then 'transfer out
                 strSQL = "SELECT pt.PipeTransactionID, pt.PipeNumber, pt.PipeCondition, pt.ModeOfFailure, DestLocation.StoreName as [To Location], pt.TransactionDate as [Trans Date] " & _
                         "FROM [PipeTransaction] as pt " & _
                         " OUTER APPLY (select StoreName from StoreLocation where LocationID =pt.DestinationLocationID) as DestLocation " & _
@@ -70,7 +70,7 @@ Public Class clsDBPipeTransaction
             Using cn As New SqlCeConnection(gConnectionString)
                 cn.Open()
                 Using cmd As New SqlCeCommand(strSQL, cn)
-                    If transType = "350" Then
+                    If transType = gTransferOut Then
                         cmd.Parameters.Add(New SqlCeParameter("@SourceLocationID", guidSrcLocation))
                     Else
                         cmd.Parameters.Add(New SqlCeParameter("@DestinationLocationID", guidSrcLocation))

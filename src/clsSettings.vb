@@ -184,7 +184,7 @@ Public Class clsSettings
             ' Module 0 of the executing assembly is the program file, so AppSettings.xml sits
             ' in the program's own folder.
             strFilePath = Path.GetDirectoryName(Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName)
-            strFullFilePath = strFilePath & "\" & "AppSettings.xml"
+            strFullFilePath = strFilePath & "\" & gAppSettingFileName
             Return strFullFilePath
         End Get
     End Property

@@ -1,12 +1,12 @@
 Public Class frmTransferDecision
 
     Private Sub btnGood_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGood.Click
-        gTransferCondition = "Good"
+        gTransferCondition = gGoodCondition
         Me.Close()
     End Sub
 
     Private Sub btnDamaged_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDamaged.Click
-        gTransferCondition = "Damaged"
+        gTransferCondition = gDamagedCondition
         Dim frmModeOfFailure As New frmModeOfFailure
         ' Cancel clears the condition and closes. Yes closes and keeps "Damaged". Retry or any
         ' other result leaves this form open for a new choice.

@@ -137,7 +137,7 @@ Public Class frmTransferIn
                     Else
                         guidPipeTransaction = System.Guid.NewGuid()
                         'update latest changes of pipe
-                        clsDBPipeTransaction.InsertRecordTransferIn(guidPipeTransaction, strConnoteNo, strPipeNo, "300", gCurrentLocationGUID, gTransferCondition, gTransferComment, gModeOfFailure, gUserGUID, Date.UtcNow)
+                        clsDBPipeTransaction.InsertRecordTransferIn(guidPipeTransaction, strConnoteNo, strPipeNo, gTransferIn, gCurrentLocationGUID, gTransferCondition, gTransferComment, gModeOfFailure, gUserGUID, Date.UtcNow)
                     End If
                     ' Rows for the same pipe are removed before the new row goes in, so each pipe
                     ' shows only once, at the top.

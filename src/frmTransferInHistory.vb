@@ -55,7 +55,7 @@ Public Class frmTransferInHistory
             Else
                 Dim dtData As DataTable
                 Windows.Forms.Cursor.Current = Cursors.WaitCursor
-                dtData = clsDBPipeTransaction.GetPipeTransaction(gCurrentLocationGUID, "300")
+                dtData = clsDBPipeTransaction.GetPipeTransaction(gCurrentLocationGUID, gTransferIn)
                 Me.gridPipe.DataSource = dtData
                 Me.lblTotal.Text = dtData.Rows.Count
             End If

@@ -160,7 +160,7 @@ Public Class frmTransferOut
                 clsDBPipeTransaction.InsertRecordTransferOut(guidPipeTransaction, _
                                                           strConnoteNo, _
                                                           strPipeCode, _
-                                                          350, _
+                                                          gTransferOut, _
                                                           mdlDeclaration.gCurrentLocationGUID, _
                                                           guidToLocation, _
                                                           mdlDeclaration.gTransferCondition, _

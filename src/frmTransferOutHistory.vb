@@ -71,7 +71,7 @@ Public Class frmTransferOutHistory
             End If
             Cursor.Current = Cursors.WaitCursor
 
-            Dim rTable As DataTable = clsDBPipeTransaction.GetPipeTransaction(gCurrentLocationGUID, 350)
+            Dim rTable As DataTable = clsDBPipeTransaction.GetPipeTransaction(gCurrentLocationGUID, gTransferOut)
             gridPipe.DataSource = rTable
             'Total pipe
 

@@ -24,8 +24,8 @@ Public Class ErrorPathTests
         Assert.StartsWith("clsDBPipeCondition.GetPipeConditionList: ", Assert.ThrowsAny(Of Exception)(Function() clsDBPipeCondition.GetPipeConditionList()).Message)
         Assert.StartsWith("clsDBPipe.GetPipes: ", Assert.ThrowsAny(Of Exception)(Function() clsDBPipe.GetPipes(Guid.NewGuid(), Today)).Message)
         Assert.StartsWith("clsDBPipe - InsertRecord: ", Assert.ThrowsAny(Of Exception)(Sub() clsDBPipe.InsertRecord(Guid.NewGuid(), "P-1", "", Guid.NewGuid(), Today, "", Today, "", Today)).Message)
-        Assert.StartsWith("clsDBPipeTransaction.GetPipeTrackingDataTable: ", Assert.ThrowsAny(Of Exception)(Function() clsDBPipeTransaction.GetPipeTransaction(Guid.NewGuid(), 350)).Message)
-        Assert.StartsWith("clsDBPipeTransaction - InsertRecordTransferIn: ", Assert.ThrowsAny(Of Exception)(Sub() clsDBPipeTransaction.InsertRecordTransferIn(Guid.NewGuid(), "", "P-1", 300, Guid.NewGuid(), "Good", "", "", Guid.NewGuid(), Today)).Message)
+        Assert.StartsWith("clsDBPipeTransaction.GetPipeTrackingDataTable: ", Assert.ThrowsAny(Of Exception)(Function() clsDBPipeTransaction.GetPipeTransaction(Guid.NewGuid(), gTransferOut)).Message)
+        Assert.StartsWith("clsDBPipeTransaction - InsertRecordTransferIn: ", Assert.ThrowsAny(Of Exception)(Sub() clsDBPipeTransaction.InsertRecordTransferIn(Guid.NewGuid(), "", "P-1", gTransferIn, Guid.NewGuid(), "Good", "", "", Guid.NewGuid(), Today)).Message)
     End Sub
 
 End Class

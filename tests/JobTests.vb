@@ -77,7 +77,7 @@ Public Class JobTests
         NewDatabase()
         Dim here As Guid = AddLocation("Yard", "Y1", False)
         Dim transactionID As Guid = Guid.NewGuid()
-        clsDBPipeTransaction.InsertRecordTransferIn(transactionID, "", "P-1", "300", here, gGoodCondition, "", "", Guid.NewGuid(), Date.UtcNow)
+        clsDBPipeTransaction.InsertRecordTransferIn(transactionID, "", "P-1", gTransferIn, here, gGoodCondition, "", "", Guid.NewGuid(), Date.UtcNow)
 
         Assert.Equal(1, clsDBPipeTransaction.GetPipeTransferIn(here, "P-1").Rows.Count)
         Assert.Equal(0, clsDBPipeTransaction.GetPipeTransferIn(Guid.NewGuid(), "P-1").Rows.Count)
@@ -93,7 +93,7 @@ Public Class JobTests
         Execute("UPDATE [PipeTransaction] SET [SyncedUTCDate] = @Synced", New SqlCeParameter("@Synced", Date.UtcNow))
         clsDBPipeTransaction.Update(transactionID, List)
 
-        Dim history As DataTable = clsDBPipeTransaction.GetPipeTransaction(here, "300")
+        Dim history As DataTable = clsDBPipeTransaction.GetPipeTransaction(here, gTransferIn)
         Assert.Equal(1, history.Rows.Count)
         Assert.Equal(transactionID, history.Rows(0)("PipeTransactionID"))
         Assert.Equal(gDamagedCondition, history.Rows(0)("PipeCondition"))
@@ -104,7 +104,7 @@ Public Class JobTests
         End Using
 
         clsDBPipeTransaction.DeleteRecord(transactionID)
-        Assert.Equal(0, clsDBPipeTransaction.GetPipeTransaction(here, "300").Rows.Count)
+        Assert.Equal(0, clsDBPipeTransaction.GetPipeTransaction(here, gTransferIn).Rows.Count)
     End Sub
 
     <Fact>
@@ -113,14 +113,14 @@ Public Class JobTests
         Dim here As Guid = AddLocation("Yard", "Y1", False)
         Dim depot As Guid = AddLocation("Depot", "D1", False)
         Dim mill As Guid = AddLocation("Mill", "M1", True)
-        clsDBPipeTransaction.InsertRecordTransferOut(Guid.NewGuid(), "TransferOut", "P-1", 350, here, depot, gGoodCondition, "", "", Guid.NewGuid(), Date.UtcNow)
+        clsDBPipeTransaction.InsertRecordTransferOut(Guid.NewGuid(), "TransferOut", "P-1", gTransferOut, here, depot, gGoodCondition, "", "", Guid.NewGuid(), Date.UtcNow)
         Threading.Thread.Sleep(20)
-        clsDBPipeTransaction.InsertRecordTransferOut(Guid.NewGuid(), "TransferOut", "P-2", 350, here, mill, gGoodCondition, "", "", Guid.NewGuid(), Date.UtcNow)
+        clsDBPipeTransaction.InsertRecordTransferOut(Guid.NewGuid(), "TransferOut", "P-2", gTransferOut, here, mill, gGoodCondition, "", "", Guid.NewGuid(), Date.UtcNow)
 
         Assert.Equal(1, clsDBPipeTransaction.GetPipeTransferOut(here, depot, "P-1").Rows.Count)
         Assert.Equal(0, clsDBPipeTransaction.GetPipeTransferOut(here, mill, "P-1").Rows.Count)
 
-        Dim history As DataTable = clsDBPipeTransaction.GetPipeTransaction(here, 350)
+        Dim history As DataTable = clsDBPipeTransaction.GetPipeTransaction(here, gTransferOut)
         Assert.Equal(2, history.Rows.Count)
         Assert.Equal("P-2", history.Rows(0)("PipeNumber"))
         Assert.Equal("Mill", history.Rows(0)("To Location"))
