@@ -3,7 +3,6 @@ Imports System.Data.SqlServerCe
 Public Class clsDBPipe
 
     Public Shared Function GetPipeID(ByVal strPipeNumber As String) As Guid
-        Dim dtsTypes As New DataSet
         Dim GuidResult As Guid
         GuidResult = Nothing
 

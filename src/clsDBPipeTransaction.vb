@@ -128,8 +128,6 @@ Public Class clsDBPipeTransaction
 
     Public Shared Sub InsertRecordTransferIn(ByVal guidPipeTransaction As Guid, ByVal strConnoteNo As String, ByVal strPipeNo As String, ByVal transactionType As Integer, ByVal guidCurrentLocation As Guid, ByVal PipeCondition As String, ByVal strDescription As String, ByVal strModeOfFailure As String, ByVal guidUserID As Guid, ByVal transUTCDate As DateTime)
         Try
-            Dim guidSrcLocation As Guid
-            guidSrcLocation = Guid.Empty
             Dim strSQL As String
             strSQL = "INSERT INTO [PipeTransaction] " & _
                      "([PipeTransactionID] ,[ConnoteNo] ,[PipeNumber] ,[TransactionType] ,[DestinationLocationID] ,[PipeCondition] ,[TransactionDescription] ,[ModeOfFailure] ,[UserID] ,[TransactionUTCDate]) " & _

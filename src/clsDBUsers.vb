@@ -4,7 +4,6 @@ Imports System.Data.SqlServerCe
 Public Class clsDBUsers
 
     Public Shared Function UserCheck(ByVal strUserName As String, ByVal strPassword As String) As Guid
-        Dim dtsTypes As New DataSet
         Dim GuidResult As Guid
         GuidResult = Nothing
         Try
@@ -15,8 +14,8 @@ Public Class clsDBUsers
                 Dim cmd As New SqlCeCommand(strSQL, cn)
                 cn.Open()
                 With cmd
-                    .Parameters.AddWithValue("@Name", strUserName).Value = strUserName
-                    .Parameters.AddWithValue("@Password", strPassword).Value = strPassword
+                    .Parameters.AddWithValue("@Name", strUserName)
+                    .Parameters.AddWithValue("@Password", strPassword)
                 End With
                 Dim reader As SqlCeDataReader
                 reader = cmd.ExecuteReader

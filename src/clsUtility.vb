@@ -20,7 +20,7 @@ Public Class clsUtility
         Try
             ' The current day formatted as dd-MM-yy names the file, so all entries from one
             ' day share it.
-            logFilename = clsUtility.GetStartUpPath() & "\Log_" & Format(Today(), "dd-MM-yy").ToString() & ".txt"
+            logFilename = clsUtility.GetStartUpPath() & "\Log_" & Format(Today(), "dd-MM-yy") & ".txt"
 
             fs1 = New System.IO.FileStream(logFilename, System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.ReadWrite)
             w = New System.IO.StreamWriter(fs1)

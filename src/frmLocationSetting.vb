@@ -18,7 +18,7 @@ Public Class frmLocationSetting
 
         ' The location code is not loaded here, so it stays empty until a location is picked from
         ' the list.
-        txtLocation.Text = gCurrentLocationName.ToString
+        txtLocation.Text = gCurrentLocationName
         txtLocationGUID.Text = gCurrentLocationGUID.ToString
         chkIsManufactory.Checked = gCurrentLocationIsManufactory
 
