@@ -29,7 +29,7 @@ Public Class frmItemTransferComment
 
     End Sub
 
-    Private Sub frmItemTransferDesc_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmItemTransferComment_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         ' Prefilled with the current comment, so reopening the dialog edits the earlier text
         ' instead of starting empty.

@@ -14,7 +14,7 @@ Public Class frmLocationSetting
 
     End Sub
 
-    Private Sub frmSetting_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLocationSetting_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' The location code is not loaded here, so it stays empty until a location is picked from
         ' the list.

@@ -11,7 +11,7 @@ Public Class frmLogon
     Private Sub txtPassword_GotFocus( _
       ByVal sender As Object, ByVal e As System.EventArgs) _
       Handles txtPassword.GotFocus
-        inputPanel1.Enabled = True
+        InputPanel1.Enabled = True
     End Sub
 
     Private Sub btnExit_Click( _

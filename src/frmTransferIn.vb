@@ -230,7 +230,7 @@ Public Class frmTransferIn
     ''' Any change to the pipe number drops the comment and mode of failure kept for the previous
     ''' pipe.
     ''' </summary>
-    Private Sub txtPipeCode_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPipeNo.TextChanged
+    Private Sub txtPipeNo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPipeNo.TextChanged
         gTransferComment = ""
         gModeOfFailure = ""
     End Sub

@@ -184,7 +184,7 @@ Public Class frmTransferOut
                 gridItem.Refresh()
             End If
 
-            ' Add a new TransferryPipeOut to the DataTable.
+            ' Add a new row for the pipe to the DataTable.
             Dim newRowDelivery As DataRow = tbTransferOut.NewRow()
             ' The first grid column has width 0 and holds the transaction ID. Remove parses it as
             ' a Guid and History matches on it.
