@@ -2,7 +2,7 @@ Imports System.Data.SqlServerCe
 
 Public Class clsDBPipeTransaction
 
-    Friend Shared Function GetPipeTransferIn(ByVal guidSrcLocation As Guid, ByVal strPipeNumber As String) As DataTable
+    Friend Shared Function GetPipeTransferIn(ByVal guidCurrentLocation As Guid, ByVal strPipeNumber As String) As DataTable
         Dim dt As DataTable
         Try
             Dim strSQL As String
@@ -12,7 +12,7 @@ Public Class clsDBPipeTransaction
                 cn.Open()
                 Using cmd As New SqlCeCommand(strSQL, cn)
                     cmd.Parameters.Add(New SqlCeParameter("@PipeNumber", strPipeNumber))
-                    cmd.Parameters.Add(New SqlCeParameter("@DestinationLocationID", guidSrcLocation))
+                    cmd.Parameters.Add(New SqlCeParameter("@DestinationLocationID", guidCurrentLocation))
                     Using da As New SqlCeDataAdapter(cmd)
                         dt = New DataTable("PipeTransaction")
                         da.Fill(dt)
@@ -51,7 +51,7 @@ Public Class clsDBPipeTransaction
         Return dt
     End Function
 
-    Friend Shared Function GetPipeTransaction(ByVal guidSrcLocation As Guid, ByVal transType As Integer) As DataTable
+    Friend Shared Function GetPipeTransaction(ByVal guidCurrentLocation As Guid, ByVal transType As Integer) As DataTable
         Dim dt As DataTable
         Try
             Dim strSQL As String
@@ -71,9 +71,9 @@ Public Class clsDBPipeTransaction
                 cn.Open()
                 Using cmd As New SqlCeCommand(strSQL, cn)
                     If transType = gTransferOut Then
-                        cmd.Parameters.Add(New SqlCeParameter("@SourceLocationID", guidSrcLocation))
+                        cmd.Parameters.Add(New SqlCeParameter("@SourceLocationID", guidCurrentLocation))
                     Else
-                        cmd.Parameters.Add(New SqlCeParameter("@DestinationLocationID", guidSrcLocation))
+                        cmd.Parameters.Add(New SqlCeParameter("@DestinationLocationID", guidCurrentLocation))
                     End If
                     cmd.Parameters.Add(New SqlCeParameter("@TransactionType", transType))
                     Using da As New SqlCeDataAdapter(cmd)

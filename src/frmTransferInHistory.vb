@@ -10,17 +10,17 @@ Public Class frmTransferInHistory
                 Windows.Forms.Cursor.Current = Cursors.WaitCursor
                 ' Column 0 is the zero-width PipeTransactionID column, which must hold text a Guid
                 ' can parse.
-                Dim AutoID As Guid = New Guid(Me.gridPipe.Item(Me.gridPipe.CurrentRowIndex, 0).ToString)
+                Dim guidTransaction As Guid = New Guid(Me.gridPipe.Item(Me.gridPipe.CurrentRowIndex, 0).ToString)
                 Dim dtData As DataTable
                 ' The database delete runs first, so if it throws, the grid row stays and the ID
                 ' is not added to the removed list.
-                clsDBPipeTransaction.DeleteRecord(AutoID)
+                clsDBPipeTransaction.DeleteRecord(guidTransaction)
                 dtData = Me.gridPipe.DataSource
                 dtData.DefaultView(Me.gridPipe.CurrentRowIndex).Delete()
                 ' Without AcceptChanges the deleted row stays in Rows with a Deleted state, so
                 ' Rows.Count would still include it.
                 dtData.AcceptChanges()
-                gTransferInRemovedList.Add(AutoID)
+                gTransferInRemovedList.Add(guidTransaction)
                 Me.lblTotal.Text = dtData.Rows.Count
             End If
         Catch ex As Exception

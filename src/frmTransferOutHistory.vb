@@ -17,20 +17,20 @@ Public Class frmTransferOutHistory
                 ' Column 0 is the hidden PipeTransactionID column (width 0), so the key is read
                 ' from the grid. A value that is not a GUID throws and is shown by the catch
                 ' below.
-                Dim oid As New Guid(gridPipe(gridPipe.CurrentRowIndex, 0).ToString)
+                Dim guidTransaction As New Guid(gridPipe(gridPipe.CurrentRowIndex, 0).ToString)
                 ' The database delete runs first. If it throws, the row stays in the grid and
                 ' nothing is added to the removed list.
-                clsDBPipeTransaction.DeleteRecord(oid)
-                Dim rTable As DataTable = gridPipe.DataSource
-                rTable.DefaultView(gridPipe.CurrentRowIndex).Delete()
+                clsDBPipeTransaction.DeleteRecord(guidTransaction)
+                Dim dtData As DataTable = gridPipe.DataSource
+                dtData.DefaultView(gridPipe.CurrentRowIndex).Delete()
                 ' AcceptChanges drops the deleted row, so Rows.Count below no longer counts it.
-                rTable.AcceptChanges()
+                dtData.AcceptChanges()
                 gridPipe.Refresh()
 
                 'Add to Deleted List
-                mdlDeclaration.gTransferOutRemovedList.Add(oid)
+                mdlDeclaration.gTransferOutRemovedList.Add(guidTransaction)
                 'Total pipe
-                lblTotal.Text = rTable.Rows.Count
+                lblTotal.Text = dtData.Rows.Count
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -71,11 +71,11 @@ Public Class frmTransferOutHistory
             End If
             Cursor.Current = Cursors.WaitCursor
 
-            Dim rTable As DataTable = clsDBPipeTransaction.GetPipeTransaction(gCurrentLocationGUID, gTransferOut)
-            gridPipe.DataSource = rTable
+            Dim dtData As DataTable = clsDBPipeTransaction.GetPipeTransaction(gCurrentLocationGUID, gTransferOut)
+            gridPipe.DataSource = dtData
             'Total pipe
 
-            lblTotal.Text = rTable.Rows.Count
+            lblTotal.Text = dtData.Rows.Count
           
         Catch ex As Exception
 

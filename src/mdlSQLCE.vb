@@ -191,11 +191,10 @@ Module mdlSQLCE
     End Sub
 
     ''' <summary>
-    ''' The gConnectionString parameter hides the module variable of the same name, so the argument
-    ''' is used. The existence check tests strNameAndPath, but the engine creates the file named in
-    ''' the connection string, so the two must point to the same file.
+    ''' The existence check tests strNameAndPath, but the engine creates the file named in the
+    ''' connection string, so the two must point to the same file.
     ''' </summary>
-    Sub SQLCECreateDatabase(ByVal strPath As String, ByVal strNameAndPath As String, ByVal gConnectionString As String)
+    Sub SQLCECreateDatabase(ByVal strPath As String, ByVal strNameAndPath As String, ByVal strConnectionString As String)
 
         Dim enginecreatedb As SqlServerCe.SqlCeEngine = Nothing
 
@@ -207,7 +206,7 @@ Module mdlSQLCE
             ' CreateDirectory does nothing if the folder already exists.
             Directory.CreateDirectory(strPath)
 
-            enginecreatedb = New SqlCeEngine(gConnectionString)
+            enginecreatedb = New SqlCeEngine(strConnectionString)
             enginecreatedb.CreateDatabase()
 
         Catch ex As SqlCeException
